@@ -41,7 +41,7 @@ Public Class About
         Dim g As Graphics = Me.CreateGraphics
 
         Try
-            Dim ThemeKey As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT\")
+            Dim ThemeKey As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
             ' The bar is 20 logical pixels tall, so 40 pixels at 192 dpi. Any registry or drawing
             ' failure is swallowed, leaving the bar undrawn.
             Gradient2.Drawgradient(g, Color.FromArgb(ThemeKey.GetValue("TopBarGrad1")), Color.FromArgb(ThemeKey.GetValue("TopBarGrad2")), New System.Drawing.Rectangle(0, 0, Me.Width, 20 * yScaleFac))

@@ -122,7 +122,7 @@ Public Class BuildIcon
         Dim ScreenG As Graphics = Me.CreateGraphics
         Try
             Dim regKey As RegistryKey
-            regKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT\")
+            regKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
             ' The title-bar colours are stored as ARGB integers; any failure here is swallowed so
             ' painting carries on without the gradient.
             Gradient2.Drawgradient(ScreenG, Color.FromArgb(CInt(regKey.GetValue("TopBarGrad1"))), Color.FromArgb(CInt(regKey.GetValue("TopBarGrad2"))), New Rectangle(0, 0, Me.Width, 20 * yScaleFac))

@@ -1,5 +1,4 @@
 Imports OpenNETCF.Windows.Forms
-Imports OpenNETCF
 
 Public Class ColorPicker
     Public bmp As Bitmap

@@ -254,7 +254,7 @@ Public Class Dossier
             Dim apath As RegistryKey
             ' CreateSubKey opens the key or creates it; any failure reading the colours is
             ' swallowed and the top bar is left undrawn.
-            apath = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT\")
+            apath = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
 
             ' The bar is 20 pixels high before scaling.
             Gradient2.Drawgradient(g, Color.FromArgb(apath.GetValue("TopBarGrad1")), Color.FromArgb(apath.GetValue("TopBarGrad2")), New Rectangle(0, 0, Width, 20 * yScaleFac))

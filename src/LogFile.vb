@@ -8,7 +8,7 @@ Module LogFile
     ''' </summary>
     Public Sub createlog()
         Dim apppath As String
-        apppath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
+        apppath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
         ' The leading backslash is needed because GetDirectoryName returns the folder without a
         ' trailing separator.

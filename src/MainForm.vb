@@ -51,7 +51,7 @@ Public Class MainForm
         Try
             ' The default is written only when the value is absent, so a colour the user chose is
             ' never overwritten. CreateSubKey also creates the key on first run.
-            Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT")
+            Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
             Dim value As Object = key.GetValue("TopBarGrad1")
             If value Is Nothing Then
                 key.SetValue("TopBarGrad1", Color.FromArgb(196, 196, 255).ToArgb.ToString)
@@ -62,7 +62,7 @@ Public Class MainForm
         ' This is a separate Try so that a failure on the first default still lets the second one
         ' be written.
         Try
-            Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT")
+            Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
             Dim value As Object = key.GetValue("TopBarGrad2")
             If value Is Nothing Then
                 key.SetValue("TopBarGrad2", Color.FromArgb(118, 132, 255).ToArgb.ToString)
@@ -96,7 +96,7 @@ Public Class MainForm
         End If
 
         ' Variable Globales
-        appath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
+        appath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
         PathStartMenu = Environment2.GetFolderPath(Environment2.SpecialFolder.Programs)
 
         Dim RepSkins As String = appath & "\Skins"
@@ -156,7 +156,7 @@ Public Class MainForm
                     FormSkin.Dispose()
                     Me.Text = "IconXT"
                 Case 1
-                    Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT")
+                    Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
                     Dim value As Object = key.GetValue("PathFaviconXT")
                     ' A missing path and a failed start both show the same warning.
                     If value Is Nothing Then
@@ -217,10 +217,10 @@ Public Class MainForm
         Dim g As Graphics = Nothing
         ' The bar is 20 px high at scale 1.0 and 40 px at 2.0. It always spans the full form
         ' width.
-        bmp = New Bitmap(Me.Width, 20 * YScaleFac)
+        bmp = New Bitmap(Me.Width, CInt(20 * YScaleFac))
         g = Graphics.FromImage(bmp)
         Try
-            Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT\")
+            Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
             ' The colours are stored as the decimal text of ToArgb, so CInt turns them back into
             ' the ARGB integer; (196,196,255) is kept as "-3881729". If a value is missing or not
             ' numeric, the exception is swallowed and the bar stays blank.

@@ -18,7 +18,7 @@ Public Class Options
         ' The chosen colour is read from VarGlobales.Couleur and saved unchanged.
         If fo.DialogResult = Windows.Forms.DialogResult.OK Then
             BtnTopGrad1.BackColor = Color.FromArgb(VarGlobales.Couleur)
-            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT\")
+            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
             reg3.SetValue("TopBarGrad1", VarGlobales.Couleur)
             reg3.Close()
         End If
@@ -32,7 +32,7 @@ Public Class Options
         fo.Dispose()
         If fo.DialogResult = Windows.Forms.DialogResult.OK Then
             BtnTopGrad2.BackColor = Color.FromArgb(VarGlobales.Couleur)
-            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT")
+            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
             reg3.SetValue("TopBarGrad2", VarGlobales.Couleur)
             reg3.Close()
         End If
@@ -41,7 +41,7 @@ Public Class Options
 
     Private Sub BtnTopGrad1Def_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTopGrad1Def.Click
 
-        Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT")
+        Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
         ' The default is stored as the string form of a signed ARGB integer. Opaque (196, 196,
         ' 255) is 0xFFC4C4FF, saved as "-3881729".
         reg3.SetValue("TopBarGrad1", Color.FromArgb(196, 196, 255).ToArgb.ToString)
@@ -52,7 +52,7 @@ Public Class Options
 
     Private Sub BtnTopGrad2Def_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTopGrad2Def.Click
 
-        Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT")
+        Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
         ' Opaque (118, 132, 255) is 0xFF7684FF, saved as "-9009921".
         reg3.SetValue("TopBarGrad2", Color.FromArgb(118, 132, 255).ToArgb.ToString)
         BtnTopGrad2.BackColor = Color.FromArgb(reg3.GetValue("TopBarGrad2"))
@@ -79,7 +79,7 @@ Public Class Options
         End With
 
         Try
-            Dim reg As RegistryKey = Registry.CurrentUser.OpenSubKey("\SOFTWARE\DALNOLIX Software\IconXT\")
+            Dim reg As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
             ' Setting Text here raises TextChanged, which writes the same path straight back to
             ' the registry.
             TextBoxFaviconXT.Text = reg.GetValue("PathFaviconXT")
@@ -91,7 +91,7 @@ Public Class Options
         Try
             ' CreateSubKey makes the key if it is missing, so the first load seeds the same
             ' defaults the reset buttons use.
-            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT")
+            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
             Dim valeurgrad1 As Object = reg3.GetValue("TopBarGrad1")
             If valeurgrad1 Is Nothing Then
                 reg3.SetValue("TopBarGrad1", Color.FromArgb(196, 196, 255).ToArgb.ToString)
@@ -107,7 +107,7 @@ Public Class Options
         End Try
 
         Try
-            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT")
+            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
             Dim valeurgrad2 As Object = reg3.GetValue("TopBarGrad2")
             If valeurgrad2 Is Nothing Then
                 reg3.SetValue("TopBarGrad2", Color.FromArgb(118, 132, 255).ToArgb.ToString)
@@ -122,7 +122,7 @@ Public Class Options
 
         Try
             ' The checkbox only reflects whether the .ixt key exists under ClassesRoot.
-            Dim reg3 As RegistryKey = Registry.ClassesRoot.OpenSubKey("\.ixt")
+            Dim reg3 As RegistryKey = Registry.ClassesRoot.OpenSubKey(".ixt")
             If reg3 Is Nothing Then
                 CheckBoxixtfile.Checked = False
             Else
@@ -139,7 +139,7 @@ Public Class Options
 
         Dim g As Graphics = Me.CreateGraphics
         Try
-            Dim reg As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT\")
+            Dim reg As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
             'Création du dégradé de la topbar:
             Gradient2.Drawgradient(g, Color.FromArgb(reg.GetValue("TopBarGrad1")), Color.FromArgb(reg.GetValue("TopBarGrad2")), New Rectangle(0, 0, Me.Width, 20 * yScaleFac))
             reg.Close()
@@ -152,7 +152,7 @@ Public Class Options
 
     Private Sub TextBoxFaviconXT_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxFaviconXT.TextChanged
 
-        Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT\")
+        Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
         ' Every keystroke is saved, with no check that the path exists.
         reg3.SetValue("PathFaviconXT", TextBoxFaviconXT.Text)
         reg3.Close()
@@ -162,23 +162,23 @@ Public Class Options
     Private Sub CheckBoxixtfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxixtfile.Click
         ' Checked already holds the state the user just clicked to.
         If CheckBoxixtfile.Checked = True Then
-            Dim reg3 As RegistryKey = Registry.ClassesRoot.CreateSubKey("\.ixt")
+            Dim reg3 As RegistryKey = Registry.ClassesRoot.CreateSubKey(".ixt")
             ' An empty name sets the key's default value, here the class name the extension points
             ' to.
             reg3.SetValue("", "ixtfile")
-            reg3 = Registry.ClassesRoot.CreateSubKey("\ixtfile")
+            reg3 = Registry.ClassesRoot.CreateSubKey("ixtfile")
             reg3.SetValue("", "IconXT Skin File")
             reg3 = Registry.ClassesRoot.CreateSubKey("ixtfile\DefaultIcon")
             reg3.SetValue("", (VarGlobales.appath + "\IconXT2Type.dll,-101"))
             reg3 = Registry.ClassesRoot.CreateSubKey("ixtfile\Shell\Open\Command")
             ' %1 is replaced with the path of the file being opened.
-            reg3.SetValue("", Chr(34) & Assembly.GetExecutingAssembly.GetName.CodeBase & Chr(34) & Chr(34) & "%1" & Chr(34))
+            reg3.SetValue("", Chr(34) & Assembly.GetExecutingAssembly.Location & Chr(34) & Chr(34) & "%1" & Chr(34))
             reg3.Close()
         Else
             Dim keyClassesRoot As RegistryKey = Registry.ClassesRoot
             ' DeleteSubKeyTree also removes the DefaultIcon and Shell subkeys created above.
-            keyClassesRoot.DeleteSubKeyTree("\.ixt")
-            keyClassesRoot.DeleteSubKeyTree("\ixtfile")
+            keyClassesRoot.DeleteSubKeyTree(".ixt")
+            keyClassesRoot.DeleteSubKeyTree("ixtfile")
             keyClassesRoot.Close()
         End If
 

@@ -65,7 +65,7 @@ Public Class Skin
         Try
             ' Both colours are stored as ARGB integers; any exception here leaves the bar without
             ' a gradient.
-            Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("\SOFTWARE\DALNOLIX Software\IconXT\")
+            Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
             Gradient2.Drawgradient( _
                     g, System.Drawing.Color.FromArgb(key.GetValue("TopBarGrad1")), _
                     System.Drawing.Color.FromArgb(key.GetValue("TopBarGrad2")), _

@@ -1,0 +1,82 @@
+Imports System.IO
+
+Public Class MainFormTests
+
+    Private Const Key As String = "SOFTWARE\DALNOLIX Software\IconXT"
+
+    <Fact>
+    Public Sub StartShowsTheThreeToolsAndThePresentation()
+        Using main As New IconXT.MainForm
+            main.Show()
+            Assert.Equal({"Icon sets", "FaviconXT", "File types"}, main.ListViewMain.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+            Assert.Equal(3, main.ListViewMain.LargeImageList.Images.Count)
+            Assert.Equal(Text("Presentation1") & vbCrLf & Text("Presentation2"), main.TextBoxPresentation.Text)
+            Assert.Equal({"Tools", "About", "Settings", "Exit"}, {main.MenuTools.Text, main.MenuAbout.Text, main.MenuSettings.Text, main.MenuExit.Text})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StartWritesTheMissingDefaultColoursAndKeepsAChosenOne()
+        Registry.CurrentUser.DeleteSubKeyTree(Key, False)
+        Using settings As RegistryKey = Registry.CurrentUser.CreateSubKey(Key)
+            settings.SetValue("TopBarGrad1", "-65536")
+        End Using
+        Using main As New IconXT.MainForm
+            main.Show()
+        End Using
+        Using settings As RegistryKey = Registry.CurrentUser.OpenSubKey(Key)
+            Assert.Equal("-65536", settings.GetValue("TopBarGrad1"))
+            Assert.Equal("-9009921", settings.GetValue("TopBarGrad2"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StartMakesSkinsAndWritesTheLogBesideTheProgram()
+        Dim folder As String = Path.GetDirectoryName(GetType(IconXT.MainForm).Assembly.Location)
+        Directory.Delete(Path.Combine(folder, "Skins"), True)
+        Using main As New IconXT.MainForm
+            main.Show()
+        End Using
+        Assert.True(Directory.Exists(Path.Combine(folder, "Skins")))
+        Dim log As String() = File.ReadAllLines(Path.Combine(folder, "IconXT_log.txt"))
+        Assert.Contains(folder, log(6))
+        Dim physical As Long = New Microsoft.VisualBasic.Devices.ComputerInfo().TotalPhysicalMemory
+        Assert.Equal("Total Physical: " & Math.Round(Math.Min(physical, UInt32.MaxValue) / 1048576) & " Mo", log(8))
+        Assert.StartsWith("Avail Virtual: ", log(13))
+    End Sub
+
+    <Fact>
+    Public Sub SelectingAToolDescribesIt()
+        Using main As New IconXT.MainForm
+            main.Show()
+            For Each name As String In {"PresentationIconXT", "PresentationFaviconXT", "PresentationFileType"}
+                main.ListViewMain.SelectedItems.Clear()
+                main.ListViewMain.Items(Array.IndexOf({"PresentationIconXT", "PresentationFaviconXT", "PresentationFileType"}, name)).Selected = True
+                Assert.Equal(Text(name), main.TextBoxPresentation.Text)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheTitleBarBlendsTheTwoSavedColours()
+        Using settings As RegistryKey = Registry.CurrentUser.CreateSubKey(Key)
+            settings.SetValue("TopBarGrad1", "-65536")
+            settings.SetValue("TopBarGrad2", "-16776961")
+        End Using
+        Using main As New IconXT.MainForm
+            main.Show()
+            Dim bar As New Bitmap(main.PictureBox1.Image)
+            Assert.Equal(Color.Red.ToArgb, bar.GetPixel(5, 0).ToArgb)
+            Assert.Equal(IconXT.Gradient2.InterpolateLinear(Color.Red, Color.Blue, 19, 0, 20).ToArgb, bar.GetPixel(bar.Width - 1, 19).ToArgb)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExitClosesTheProgram()
+        Dim main As New IconXT.MainForm
+        main.Show()
+        main.MenuExit.PerformClick()
+        Assert.True(main.IsDisposed)
+    End Sub
+
+End Class
