@@ -17,7 +17,7 @@ Public Class Dossier
 
     End Sub
 
-    Public gDossierRacine As String = "\"
+    Public gDossierRacine As String = IO.Path.DirectorySeparatorChar
     Dim SelectedFolder As String
     Dim SelectedFolderName As String
     'Création objet langage
@@ -240,9 +240,11 @@ Public Class Dossier
     End Sub
 
     Private Sub MnuSelectListbox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuSelectListbox.Click
+        MenuDossierNext_Click(sender, e)
     End Sub
 
     Private Sub MnuSelectTreeview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuSelectTreeview.Click
+        MenuDossierNext_Click(sender, e)
     End Sub
 
     Private Sub Dossier_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint

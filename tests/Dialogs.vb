@@ -1,4 +1,3 @@
-Imports System.Linq
 Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -6,14 +5,20 @@ Imports System.Reflection
 ''' <summary>
 ''' Runs what a test does while answering the windows it opens modally: each message box is
 ''' closed and its text kept; each other form is named in the list and handed to the answer,
-''' or closed when there is none.
+''' or closed when there is none or it fails. A call made inside an answer takes the windows over until it
+''' returns.
 ''' </summary>
 Module Dialogs
 
+    Private handled As New HashSet(Of Form)
+    Private current As Timer
+
     Public Function Shown(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
-        Dim handled As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim failure As Exception = Nothing
+        Dim outer As Timer = current
         Dim timer As New Timer With {.Interval = 50}
+        handled.UnionWith(Application.OpenForms.Cast(Of Form)())
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                        If f.Visible AndAlso handled.Add(f) Then
@@ -23,18 +28,29 @@ Module Dialogs
                                                f.BeginInvoke(New Action(AddressOf f.Close))
                                            Else
                                                seen.Add(f.Name)
-                                               f.BeginInvoke(If(answer Is Nothing, New Action(AddressOf f.Close), Sub() answer(f)))
+                                               f.BeginInvoke(Sub()
+                                                                 Try
+                                                                     If answer IsNot Nothing Then answer(f)
+                                                                 Catch ex As Exception
+                                                                     failure = ex
+                                                                 End Try
+                                                                 If failure IsNot Nothing OrElse answer Is Nothing Then f.Close()
+                                                             End Sub)
                                            End If
                                        End If
                                    Next
                                End Sub
+        If outer IsNot Nothing Then outer.Stop()
+        current = timer
         timer.Start()
         Try
             action()
         Finally
-            timer.Stop()
             timer.Dispose()
+            current = outer
+            If outer IsNot Nothing Then outer.Start()
         End Try
+        If failure IsNot Nothing Then Throw New Exception("The answer to a window failed", failure)
         Return seen
     End Function
 

@@ -79,4 +79,58 @@ Public Class MainFormTests
         Assert.True(main.IsDisposed)
     End Sub
 
+    <Fact>
+    Public Sub FaviconXTStartsTheSavedProgramOrWarns()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim program As String = Path.Combine(folder, "faviconxt")
+        File.WriteAllText(program, "#!/bin/sh" & vbLf & "touch """ & program & ".started""" & vbLf)
+        Process.Start("chmod", "+x """ & program & """").WaitForExit()
+        Dim answers As New List(Of String)
+        Using main As New IconXT.MainForm
+            main.Show()
+            main.ListViewMain.Items(1).Selected = True
+            For Each saved As String In {Nothing, program & ".missing", program}
+                Using settings As RegistryKey = Registry.CurrentUser.CreateSubKey(Key)
+                    settings.DeleteValue("PathFaviconXT", False)
+                    If saved IsNot Nothing Then settings.SetValue("PathFaviconXT", saved)
+                End Using
+                answers.AddRange(Shown(Sub() Raise(main.ListViewMain, "OnItemActivate", EventArgs.Empty)))
+            Next
+        End Using
+        Assert.Equal({Text("FaviconXTWarning"), Text("FaviconXTWarning")}, answers)
+        Dim waited As Integer = 0
+        While Not File.Exists(program & ".started") AndAlso waited < 100
+            Threading.Thread.Sleep(50)
+            waited += 1
+        End While
+        Assert.True(File.Exists(program & ".started"))
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheVersionAndOpensTheSiteInTheBrowser()
+        Dim browsed As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "iexplore.log")
+        File.Delete(browsed)
+        Dim version As String = Nothing, logo As Image = Nothing
+        Using main As New IconXT.MainForm
+            main.Show()
+            Shown(Sub() main.MenuAbout.PerformClick(),
+                Sub(form)
+                    Dim about As IconXT.About = CType(form, IconXT.About)
+                    version = about.LblVersion.Text
+                    logo = about.PictureBox21.Image
+                    Raise(about.LinkLabelSELRILIA, "OnClick", EventArgs.Empty)
+                    about.Close()
+                End Sub)
+        End Using
+        Assert.Equal("IconXT 1.5.0." & GetType(IconXT.MainForm).Assembly.GetName().Version.Build, version)
+        Assert.NotNull(logo)
+        Dim waited As Integer = 0
+        While Not File.Exists(browsed) AndAlso waited < 100
+            Threading.Thread.Sleep(50)
+            waited += 1
+        End While
+        Assert.Equal("www.minolix.example", File.ReadAllText(browsed).Trim())
+    End Sub
+
 End Class
