@@ -87,11 +87,11 @@ Public Class Dossier
     End Sub
 
     Sub RecupPath(ByVal wPath As String)
-        If wPath = "\" Then
-            Me.SelectedFolder = "\"
+        If wPath = gDossierRacine Then
+            Me.SelectedFolder = gDossierRacine
         Else
             ' Paths are stored with a trailing backslash, e.g. "\Windows" becomes "\Windows\"; the
-            ' root stays "\" so it never becomes "\\".
+            ' root stays as it is ("\" on the device) so it never becomes "\\".
             Me.SelectedFolder = wPath + "\"
         End If
         StatusBar1.Text = ComboBoxNbreIcon.SelectedItem & " | " & Me.SelectedFolder
