@@ -44,7 +44,7 @@ Public Class MainForm
         ' Load, both are 0 and this label gets zero size.
         temp.Bounds = New Rectangle(3 * XScaleFac, 2 * YScaleFac, 100 * XScaleFac, 16 * YScaleFac)
         temp.Text = rm.GetString("MainGrd", ci)
-        Me.Controls.Add(temp)
+        PictureBox1.Controls.Add(temp)
         temp.BringToFront()
 
         '-- set default registry values

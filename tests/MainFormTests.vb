@@ -65,6 +65,7 @@ Public Class MainFormTests
         End Using
         Using main As New IconXT.MainForm
             main.Show()
+            Assert.Equal(Text("MainGrd"), main.PictureBox1.Controls(0).Text)
             Dim bar As New Bitmap(main.PictureBox1.Image)
             Assert.Equal(Color.Red.ToArgb, bar.GetPixel(5, 0).ToArgb)
             Assert.Equal(IconXT.Gradient2.InterpolateLinear(Color.Red, Color.Blue, 19, 0, 20).ToArgb, bar.GetPixel(bar.Width - 1, 19).ToArgb)
