@@ -65,3 +65,17 @@ Module Dialogs
     End Sub
 
 End Module
+
+''' <summary>The program's settings key under HKEY_CURRENT_USER.</summary>
+Module Settings
+
+    Public Const Key As String = "SOFTWARE\DALNOLIX Software\IconXT"
+
+    Public Sub SaveColours(ByVal first As String, ByVal second As String)
+        Using settings As RegistryKey = Registry.CurrentUser.CreateSubKey(Key)
+            settings.SetValue("TopBarGrad1", first)
+            settings.SetValue("TopBarGrad2", second)
+        End Using
+    End Sub
+
+End Module

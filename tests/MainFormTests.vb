@@ -2,8 +2,6 @@ Imports System.IO
 
 Public Class MainFormTests
 
-    Private Const Key As String = "SOFTWARE\DALNOLIX Software\IconXT"
-
     <Fact>
     Public Sub StartShowsTheThreeToolsAndThePresentation()
         Using main As New IconXT.MainForm
@@ -33,7 +31,8 @@ Public Class MainFormTests
     <Fact>
     Public Sub StartMakesSkinsAndWritesTheLogBesideTheProgram()
         Dim folder As String = Path.GetDirectoryName(GetType(IconXT.MainForm).Assembly.Location)
-        Directory.Delete(Path.Combine(folder, "Skins"), True)
+        If Directory.Exists(Path.Combine(folder, "Skins")) Then Directory.Delete(Path.Combine(folder, "Skins"), True)
+        File.Delete(Path.Combine(folder, "IconXT_log.txt"))
         Using main As New IconXT.MainForm
             main.Show()
         End Using
@@ -49,20 +48,18 @@ Public Class MainFormTests
     Public Sub SelectingAToolDescribesIt()
         Using main As New IconXT.MainForm
             main.Show()
-            For Each name As String In {"PresentationIconXT", "PresentationFaviconXT", "PresentationFileType"}
+            Dim names As String() = {"PresentationIconXT", "PresentationFaviconXT", "PresentationFileType"}
+            For i As Integer = 0 To 2
                 main.ListViewMain.SelectedItems.Clear()
-                main.ListViewMain.Items(Array.IndexOf({"PresentationIconXT", "PresentationFaviconXT", "PresentationFileType"}, name)).Selected = True
-                Assert.Equal(Text(name), main.TextBoxPresentation.Text)
+                main.ListViewMain.Items(i).Selected = True
+                Assert.Equal(Text(names(i)), main.TextBoxPresentation.Text)
             Next
         End Using
     End Sub
 
     <Fact>
     Public Sub TheTitleBarBlendsTheTwoSavedColours()
-        Using settings As RegistryKey = Registry.CurrentUser.CreateSubKey(Key)
-            settings.SetValue("TopBarGrad1", "-65536")
-            settings.SetValue("TopBarGrad2", "-16776961")
-        End Using
+        SaveColours("-65536", "-16776961")
         Using main As New IconXT.MainForm
             main.Show()
             Assert.Equal(Text("MainGrd"), main.PictureBox1.Controls(0).Text)

@@ -1,7 +1,5 @@
 Public Class OptionsTests
 
-    Private Const Key As String = "SOFTWARE\DALNOLIX Software\IconXT"
-
     Private Function Saved(ByVal name As String) As Object
         Using settings As RegistryKey = Registry.CurrentUser.OpenSubKey(Key)
             Return settings.GetValue(name)
@@ -10,10 +8,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub SettingsShowAndSaveTheColoursAndTheFaviconXTPath()
-        Using settings As RegistryKey = Registry.CurrentUser.CreateSubKey(Key)
-            settings.SetValue("TopBarGrad1", "-65536")
-            settings.SetValue("TopBarGrad2", "-16776961")
-        End Using
+        SaveColours("-65536", "-16776961")
         Dim shownColours As Integer() = Nothing, picked As Color, restored As Color
         Using main As New IconXT.MainForm
             main.Show()
