@@ -1,12 +1,10 @@
-Imports System.Reflection
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' Runs what a test does while answering the windows it opens modally: each message box is
 ''' closed and its text kept; each other form is named in the list and handed to the answer,
-''' or closed when there is none or it fails. A call made inside an answer takes the windows over until it
-''' returns.
+''' or closed when there is none or it fails. A call made inside an answer takes the windows
+''' over until it returns.
 ''' </summary>
 Module Dialogs
 
@@ -22,7 +20,7 @@ Module Dialogs
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                        If f.Visible AndAlso handled.Add(f) Then
-                                           Dim box As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                           Dim box As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                            If box IsNot Nothing Then
                                                seen.Add(CStr(box.GetValue(f)))
                                                f.BeginInvoke(New Action(AddressOf f.Close))
@@ -61,7 +59,7 @@ Module Dialogs
 
     ''' <summary>Raises a protected On... event method of a control, as a tap on it does.</summary>
     Public Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
     End Sub
 
 End Module

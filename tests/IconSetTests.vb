@@ -1,7 +1,3 @@
-Imports System.Globalization
-Imports System.IO
-Imports System.Threading
-
 Public Class IconSetTests
 
     ''' <summary>Starts the program as Main does, for its folder and Start Menu.</summary>
@@ -126,11 +122,11 @@ Public Class IconSetTests
 
     <Fact>
     Public Sub ThePredefinedFoldersFollowTheLanguageAndOthersGetTheTreeOnly()
-        Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Dim culture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Using main As IconXT.MainForm = Started()
             Try
                 For Each language As String() In {({"fr-FR", "Programmes"}), ({"de-DE", "Startmenü Programme"}), ({"es-ES", Nothing})}
-                    Thread.CurrentThread.CurrentCulture = New CultureInfo(language(0))
+                    Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo(language(0))
                     Using dossier As New IconXT.Dossier
                         dossier.Show()
                         Assert.Equal(language(1) IsNot Nothing, dossier.RadioButtonPredefined.Enabled)
@@ -139,7 +135,7 @@ Public Class IconSetTests
                     End Using
                 Next
             Finally
-                Thread.CurrentThread.CurrentCulture = culture
+                Threading.Thread.CurrentThread.CurrentCulture = culture
             End Try
         End Using
     End Sub
