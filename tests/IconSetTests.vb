@@ -84,7 +84,7 @@ Public Class IconSetTests
     Public Sub DossierNextWarnsUntilAFolderAndAnIconAreChosen()
         Using main As IconXT.MainForm = Started()
             Dim dossier As New IconXT.Dossier
-            Dim noFolder, noIcon, noTreeFolder As List(Of String)
+            Dim noFolder As List(Of String) = Nothing, noIcon As List(Of String) = Nothing, noTreeFolder As List(Of String) = Nothing
             Shown(Sub() dossier.ShowDialog(),
                 Sub(form)
                     noFolder = Shown(Sub() dossier.MnuSelectListbox.PerformClick())
