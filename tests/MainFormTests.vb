@@ -1,5 +1,14 @@
 Public Class MainFormTests
 
+    ''' <summary>Whether the file that a started program writes is there within five seconds.</summary>
+    Private Function WaitFor(ByVal file As String) As Boolean
+        For waited As Integer = 1 To 100
+            If IO.File.Exists(file) Then Return True
+            Threading.Thread.Sleep(50)
+        Next
+        Return IO.File.Exists(file)
+    End Function
+
     <Fact>
     Public Sub StartShowsTheThreeToolsAndThePresentation()
         Using main As New IconXT.MainForm
@@ -95,12 +104,7 @@ Public Class MainFormTests
             Next
         End Using
         Assert.Equal({Text("FaviconXTWarning"), Text("FaviconXTWarning")}, answers)
-        Dim waited As Integer = 0
-        While Not File.Exists(program & ".started") AndAlso waited < 100
-            Threading.Thread.Sleep(50)
-            waited += 1
-        End While
-        Assert.True(File.Exists(program & ".started"))
+        Assert.True(WaitFor(program & ".started"))
     End Sub
 
     <Fact>
@@ -121,11 +125,7 @@ Public Class MainFormTests
         End Using
         Assert.Equal("IconXT 1.5.0." & GetType(IconXT.MainForm).Assembly.GetName().Version.Build, version)
         Assert.NotNull(logo)
-        Dim waited As Integer = 0
-        While Not File.Exists(browsed) AndAlso waited < 100
-            Threading.Thread.Sleep(50)
-            waited += 1
-        End While
+        Assert.True(WaitFor(browsed))
         Assert.Equal("www.minolix.example", File.ReadAllText(browsed).Trim())
     End Sub
 

@@ -74,14 +74,15 @@ Public Class OptionsTests
             End Sub)
         Assert.Equal(40, slider)
         Assert.Equal("90", box)
-        Assert.Equal(Color.FromArgb(pointed.R, pointed.G, pointed.B).ToArgb.ToString, IconXT.VarGlobales.Couleur)
+        Dim handedBack As String = Color.FromArgb(pointed.R, pointed.G, pointed.B).ToArgb.ToString
+        Assert.Equal(handedBack, IconXT.VarGlobales.Couleur)
         Dim cancelled As New IconXT.ColorPicker
         Shown(Sub() cancelled.ShowDialog(),
             Sub(form)
                 cancelled.TextBoxRouge.Text = "7"
                 cancelled.ButtonCancel.PerformClick()
             End Sub)
-        Assert.Equal(Color.FromArgb(pointed.R, pointed.G, pointed.B).ToArgb.ToString, IconXT.VarGlobales.Couleur)
+        Assert.Equal(handedBack, IconXT.VarGlobales.Couleur)
     End Sub
 
     <Fact>

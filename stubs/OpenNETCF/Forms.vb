@@ -27,7 +27,7 @@ Namespace Windows.Forms
     Public Class ListBox2
         Inherits Global.System.Windows.Forms.ListBox
 
-        Private pItems As New ListItemCollection(Me)
+        Private pItems As New ListItemCollection(MyBase.Items)
         Public EvenItemColor, LineColor As Color
         Public ImageList As Global.System.Windows.Forms.ImageList
         Public ShowLines, ShowScrollbar, WrapText As Boolean
@@ -39,36 +39,30 @@ Namespace Windows.Forms
         End Property
 
         Public Class ListItemCollection
-            Private owner As ListBox2
+            Private shown As ObjectCollection
 
-            Public Sub New(ByVal owner As ListBox2)
-                Me.owner = owner
+            Public Sub New(ByVal shown As ObjectCollection)
+                Me.shown = shown
             End Sub
 
             Public Function Add(ByVal text As String) As ListItem
                 Dim item As New ListItem With {.Text = text}
-                owner.BaseItems.Add(item)
+                shown.Add(item)
                 Return item
             End Function
 
             Default Public ReadOnly Property Item(ByVal index As Integer) As ListItem
                 Get
-                    Return CType(owner.BaseItems(index), ListItem)
+                    Return CType(shown(index), ListItem)
                 End Get
             End Property
 
             Public ReadOnly Property Count() As Integer
                 Get
-                    Return owner.BaseItems.Count
+                    Return shown.Count
                 End Get
             End Property
         End Class
-
-        Private ReadOnly Property BaseItems() As ObjectCollection
-            Get
-                Return MyBase.Items
-            End Get
-        End Property
     End Class
 
     Public Class ListItem
