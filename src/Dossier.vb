@@ -64,8 +64,13 @@ Public Class Dossier
         Dim nodDossier As TreeNodeDirectory
         For Each sDossier In aDossier
             nodDossier = New TreeNodeDirectory(sDossier)
-            ' Subfolders are listed here only to decide whether the node needs the dummy child.
-            aSousDossier = Directory.GetDirectories(sDossier)
+            ' Subfolders are listed here only to decide whether the node needs the dummy child; a
+            ' folder this user may not read is shown as one without subfolders.
+            Try
+                aSousDossier = Directory.GetDirectories(sDossier)
+            Catch ex As Exception
+                aSousDossier = New String() {}
+            End Try
             If aSousDossier.Length > 0 Then
                 ' This dummy child only makes the expand arrow show; BeforeExpand swaps it for the
                 ' real subfolders, so each folder is only read when it is opened.

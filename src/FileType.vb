@@ -24,6 +24,8 @@ Public Class FileType
         Dim xlistitem As ListViewItem
         Dim xsubkey As RegistryKey
         kcount = Registry.ClassesRoot.SubKeyCount
+        Me.progressbar21.Value = 0
+        Me.Listview1.Items.Clear()
         Me.progressbar21.Maximum = kcount
         For Each s As String In Registry.ClassesRoot.GetSubKeyNames
 

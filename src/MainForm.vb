@@ -70,6 +70,8 @@ Public Class MainForm
             key.Close()
         Catch ex As Exception
         End Try
+        ' The bar was drawn during InitializeComponent, before the defaults above were written.
+        MainForm_Resize(Me, EventArgs.Empty)
 
         If AutoScaleDimensions.Width = 192 Then
             Dim ImagelistSq64 As New ImageList

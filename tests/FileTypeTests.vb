@@ -15,7 +15,7 @@ Public Class FileTypeTests
         Register(".xtest", "xtestfile")
         Register("xtestfile\DefaultIcon", "xtest.dll,-3")
         Register("xtestfile\Shell\Open\Command", "xtest.exe %1")
-        Dim cells As String() = Nothing, labels As String() = Nothing, types As Object() = Nothing, full As Boolean
+        Dim cells As String() = Nothing, labels As String() = Nothing, types As Object() = Nothing, full, once As Boolean
         Using main As New IconXT.MainForm
             main.Show()
             main.ListViewMain.Items(2).Selected = True
@@ -23,7 +23,9 @@ Public Class FileTypeTests
                 Sub(form)
                     Dim fileTypes As IconXT.FileType = CType(form, IconXT.FileType)
                     fileTypes.Button1.PerformClick()
+                    fileTypes.Button1.PerformClick()
                     full = fileTypes.ProgressBar21.Value = fileTypes.ProgressBar21.Maximum
+                    once = fileTypes.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).Distinct().Count() = fileTypes.ListView1.Items.Count
                     cells = Row(fileTypes.ListView1, ".xtest").SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(c) c.Text).ToArray()
                     Row(fileTypes.ListView1, ".xtest").Selected = True
                     labels = {fileTypes.LblExt.Text, fileTypes.LblFileType.Text, fileTypes.LblIcon.Text, fileTypes.LblApplication.Text}
@@ -36,6 +38,7 @@ Public Class FileTypeTests
                 End Sub)
         End Using
         Assert.True(full)
+        Assert.True(once)
         Assert.Equal({".xtest", "xtestfile", "xtest.dll,-3", "xtest.exe %1"}, cells)
         Assert.Equal({"Extension : .xtest", "File Type : xtestfile", "Icon : xtest.dll,-3", "Application : xtest.exe %1"}, labels)
         Assert.Contains("xtestfile", types)

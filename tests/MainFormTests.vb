@@ -26,13 +26,17 @@ Public Class MainFormTests
         Using settings As RegistryKey = Registry.CurrentUser.CreateSubKey(Key)
             settings.SetValue("TopBarGrad1", "-65536")
         End Using
+        Dim bar As Bitmap
         Using main As New IconXT.MainForm
             main.Show()
+            bar = New Bitmap(main.PictureBox1.Image)
         End Using
         Using settings As RegistryKey = Registry.CurrentUser.OpenSubKey(Key)
             Assert.Equal("-65536", settings.GetValue("TopBarGrad1"))
             Assert.Equal("-9009921", settings.GetValue("TopBarGrad2"))
         End Using
+        Assert.Equal(Color.Red.ToArgb, bar.GetPixel(5, 0).ToArgb)
+        Assert.Equal(IconXT.Gradient2.InterpolateLinear(Color.Red, Color.FromArgb(118, 132, 255), 19, 0, 20).ToArgb, bar.GetPixel(bar.Width - 1, 19).ToArgb)
     End Sub
 
     <Fact>
