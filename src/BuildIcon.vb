@@ -69,10 +69,10 @@ Public Class BuildIcon
         If CheckBoxDossIcon.Checked = True Then
             Try
                 ' Opening the file this way replaces any existing icon.lnk.
-                Dim FileSW As New StreamWriter(Dossier_folderpath & "icon.lnk")
-                FileSW.WriteLine("1#" & appath & "\Skins\" & Main_Pathdll & ",-" & Dossier_foldericon)
-                FileSW.Flush()
-                FileSW.Close()
+                Using FileSW As New StreamWriter(Dossier_folderpath & "icon.lnk")
+                    FileSW.WriteLine("1#" & appath & "\Skins\" & Main_Pathdll & ",-" & Dossier_foldericon)
+                    FileSW.Flush()
+                End Using
             Catch ex As Exception
 
                 MsgBox(ex.Message)
@@ -88,10 +88,10 @@ Public Class BuildIcon
         If CheckBoxStartmenu.Checked = True Then
             Try
 
-                Dim FileSW As New StreamWriter(PathStartMenu & "\" & Dossier_foldername & ".lnk")
-                FileSW.WriteLine("1#" & """" & Dossier_folderpath & """")
-                FileSW.Flush()
-                FileSW.Close()
+                Using FileSW As New StreamWriter(PathStartMenu & "\" & Dossier_foldername & ".lnk")
+                    FileSW.WriteLine("1#" & """" & Dossier_folderpath & """")
+                    FileSW.Flush()
+                End Using
 
             Catch ex As Exception
 

@@ -82,7 +82,7 @@ Public Class ColorPicker
     Private Sub Pbox_palette_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pbox_palette.MouseMove
         ' GetPixel throws when the pointer goes past the bitmap's edges; those moves are ignored.
         Try
-            Dim textImage As New Bitmap(Pbox_palette.Image)
+            Dim textImage As Bitmap = Pbox_palette.Image
             Dim unePX As New Color
             unePX = textImage.GetPixel(e.X, e.Y)
             rouge = unePX.R

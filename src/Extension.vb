@@ -25,6 +25,7 @@ Public Class Extension
                 Dim sb As String
                 subkey = Registry.ClassesRoot.OpenSubKey(s)
                 sb = subkey.GetValue("")
+                subkey.Close()
                 Try
                     Me.ComboBox1.Items.Add(sb)
              

@@ -57,7 +57,9 @@ Public Class FileType
                     xlistitem.SubItems.Add(sbc)
                     looksubkey.Close()
                 Catch ex As Exception
-
+                    ' A type without DefaultIcon gets an empty icon column, so the command stays
+                    ' in the fourth one.
+                    xlistitem.SubItems.Add("")
                 End Try
 
                 ' A type key without Shell\Open\Command gives Nothing, so the exception adds no
@@ -105,8 +107,8 @@ Public Class FileType
             Dim itm As ListViewItem
             itm = ListView1.Items(Listview1.SelectedIndices(0))
 
-            ' A row without an icon or command has fewer subitems, so the indexed read throws and
-            ' its message is shown instead.
+            ' A row without a command has fewer subitems, so the indexed read throws and its
+            ' message is shown instead.
             Try
                 LblExt.Text = "Extension : " + itm.Text
                 LblFileType.Text = "File Type : " + itm.SubItems(1).Text

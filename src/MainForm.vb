@@ -160,6 +160,7 @@ Public Class MainForm
                 Case 1
                     Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
                     Dim value As Object = key.GetValue("PathFaviconXT")
+                    key.Close()
                     ' A missing path and a failed start both show the same warning.
                     If value Is Nothing Then
                         MsgBox(rm.GetString("FaviconXTWarning", ci), MsgBoxStyle.Exclamation)
@@ -230,8 +231,10 @@ Public Class MainForm
             key.Close()
         Catch ex As Exception
         End Try
+        Dim previous As Image = PictureBox1.Image
         PictureBox1.Image = bmp
-        ' Only the Graphics is disposed. The bitmap stays in use as the PictureBox image.
+        ' The bitmap stays in use as the PictureBox image; the one it replaces is disposed.
+        If previous IsNot Nothing Then previous.Dispose()
         g.Dispose()
     End Sub
 End Class

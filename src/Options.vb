@@ -166,10 +166,13 @@ Public Class Options
             ' An empty name sets the key's default value, here the class name the extension points
             ' to.
             reg3.SetValue("", "ixtfile")
+            reg3.Close()
             reg3 = Registry.ClassesRoot.CreateSubKey("ixtfile")
             reg3.SetValue("", "IconXT Skin File")
+            reg3.Close()
             reg3 = Registry.ClassesRoot.CreateSubKey("ixtfile\DefaultIcon")
             reg3.SetValue("", (VarGlobales.appath + "\IconXT2Type.dll,-101"))
+            reg3.Close()
             reg3 = Registry.ClassesRoot.CreateSubKey("ixtfile\Shell\Open\Command")
             ' %1 is replaced with the path of the file being opened.
             reg3.SetValue("", Chr(34) & Assembly.GetExecutingAssembly.Location & Chr(34) & Chr(34) & "%1" & Chr(34))

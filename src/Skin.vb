@@ -111,8 +111,9 @@ Public Class TransparentLabel : Inherits Control
             'Reset mark to paint once
             bPaintOnce = False
             With e.Graphics
-                .DrawString(Text, Font, New SolidBrush(Me.ForeColor), CSng(1), CSng(1))
-                .Dispose()
+                Dim brush As New SolidBrush(Me.ForeColor)
+                .DrawString(Text, Font, brush, CSng(1), CSng(1))
+                brush.Dispose()
             End With
         End If
     End Sub

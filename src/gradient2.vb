@@ -24,9 +24,10 @@ Module Gradient2
 
     ''' <summary>
     ''' Each channel is blended linearly. For red going from 0 to 200, position 25 in 0..100 gives
-    ''' 50. Alpha is always 255.
+    ''' 50. Alpha is always 255. An empty range (a bar of height 0) gives the first colour.
     ''' </summary>
     Public Function InterpolateLinear(ByVal first As Color, ByVal second As Color, ByVal position As Single, ByVal startc As Single, ByVal endc As Single) As Color
+        If endc = startc Then Return first
         'Gets interpolated color at 'position' between start and end
         Dim resultR As Double = (second.R * (position - startc) + first.R * (endc - position)) / (endc - startc)
         Dim resultG As Double = (second.G * (position - startc) + first.G * (endc - position)) / (endc - startc)

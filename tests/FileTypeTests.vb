@@ -45,9 +45,11 @@ Public Class FileTypeTests
     End Sub
 
     <Fact>
-    Public Sub ARowWithoutACommandShowsTheError()
+    Public Sub ARowWithoutACommandShowsTheErrorAndOneWithoutAnIconKeepsItsCommand()
         Register(".xnocommand", "xnocommandfile")
         Register("xnocommandfile\DefaultIcon", "xnocommand.dll,-1")
+        Register(".xnoicon", "xnoiconfile")
+        Register("xnoiconfile\Shell\Open\Command", "xnoicon.exe %1")
         Using types As New IconXT.FileType
             types.Show()
             types.Button1.PerformClick()
@@ -55,6 +57,9 @@ Public Class FileTypeTests
             Assert.Equal(3, Row(types.ListView1, ".xnocommand").SubItems.Count)
             Assert.Equal(1, messages.Count)
             Assert.Equal("Icon : xnocommand.dll,-1", types.LblIcon.Text)
+            types.ListView1.SelectedItems.Clear()
+            Assert.Empty(Shown(Sub() Row(types.ListView1, ".xnoicon").Selected = True))
+            Assert.Equal({"Icon : ", "Application : xnoicon.exe %1"}, {types.LblIcon.Text, types.LblApplication.Text})
         End Using
     End Sub
 
