@@ -15,14 +15,14 @@ Public Class BuildIcon
         'Calculate the resolution factors
         yScaleFac = Me.AutoScaleDimensions.Height / 96
         xScaleFac = Me.AutoScaleDimensions.Width / 96
-        Dim NgrdLaby As New TransparentLabel
-        With NgrdLaby
+        Dim BuildGrd As New TransparentLabel
+        With BuildGrd
             .Font = New System.Drawing.Font("Tahoma", 8, FontStyle.Bold)
             .Bounds = New Rectangle(3 * xScaleFac, 2 * yScaleFac, 100 * xScaleFac, 16 * yScaleFac)
             .Text = rm.GetString("BuildGrd", ci)
         End With
-        Me.Controls.Add(NgrdLaby)
-        NgrdLaby.BringToFront()
+        Me.Controls.Add(BuildGrd)
+        BuildGrd.BringToFront()
         ProgressBar21.Value = 0
 
         If Mode = "Predefined" Then

@@ -82,9 +82,9 @@ Public Class ColorPicker
     Private Sub Pbox_palette_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pbox_palette.MouseMove
         ' GetPixel throws when the pointer goes past the bitmap's edges; those moves are ignored.
         Try
-            Dim textImage As Bitmap = Pbox_palette.Image
+            Dim palette As Bitmap = Pbox_palette.Image
             Dim unePX As New Color
-            unePX = textImage.GetPixel(e.X, e.Y)
+            unePX = palette.GetPixel(e.X, e.Y)
             rouge = unePX.R
             vert = unePX.G
             bleu = unePX.B

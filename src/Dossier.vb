@@ -258,14 +258,14 @@ Public Class Dossier
         ' This Graphics is created here rather than taken from e, so it must be disposed below.
         g = Me.CreateGraphics()
         Try
-            Dim apath As RegistryKey
+            Dim key As RegistryKey
             ' CreateSubKey opens the key or creates it; any failure reading the colours is
             ' swallowed and the top bar is left undrawn.
-            apath = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
+            key = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
 
             ' The bar is 20 pixels high before scaling.
-            Gradient2.Drawgradient(g, Color.FromArgb(apath.GetValue("TopBarGrad1")), Color.FromArgb(apath.GetValue("TopBarGrad2")), New Rectangle(0, 0, Width, 20 * yScaleFac))
-            apath.Close()
+            Gradient2.Drawgradient(g, Color.FromArgb(key.GetValue("TopBarGrad1")), Color.FromArgb(key.GetValue("TopBarGrad2")), New Rectangle(0, 0, Width, 20 * yScaleFac))
+            key.Close()
 
         Catch ex As Exception
         End Try

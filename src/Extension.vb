@@ -22,12 +22,12 @@ Public Class Extension
             If s.StartsWith(".") Then
 
                 Dim subkey As RegistryKey
-                Dim sb As String
+                Dim typeName As String
                 subkey = Registry.ClassesRoot.OpenSubKey(s)
-                sb = subkey.GetValue("")
+                typeName = subkey.GetValue("")
                 subkey.Close()
                 Try
-                    Me.ComboBox1.Items.Add(sb)
+                    Me.ComboBox1.Items.Add(typeName)
              
                 Catch ex As Exception
 

@@ -18,9 +18,9 @@ Public Class FileType
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Dim kcount As Integer
-        Dim sb As String
-        Dim sbb As String
-        Dim sbc As String
+        Dim typeName As String
+        Dim openCommand As String
+        Dim iconPath As String
         Dim xlistitem As ListViewItem
         Dim xsubkey As RegistryKey
         kcount = Registry.ClassesRoot.SubKeyCount
@@ -44,17 +44,17 @@ Public Class FileType
                 xsubkey = Registry.ClassesRoot.OpenSubKey(s)
                 ' The default value of an extension key is its file type name, and the icon and
                 ' open command are read under that type's key.
-                sb = xsubkey.GetValue("")
+                typeName = xsubkey.GetValue("")
                 ' Row columns are extension, type, icon and command, and
                 ' ListView1_SelectedIndexChanged reads them by index 1 to 3.
-                xlistitem.SubItems.Add(sb)
+                xlistitem.SubItems.Add(typeName)
                 Try
 
                     'on recupere l icone
                     Dim looksubkey As RegistryKey
-                    looksubkey = Registry.ClassesRoot.OpenSubKey(sb + "\DefaultIcon\")
-                    sbc = looksubkey.GetValue("")
-                    xlistitem.SubItems.Add(sbc)
+                    looksubkey = Registry.ClassesRoot.OpenSubKey(typeName + "\DefaultIcon\")
+                    iconPath = looksubkey.GetValue("")
+                    xlistitem.SubItems.Add(iconPath)
                     looksubkey.Close()
                 Catch ex As Exception
                     ' A type without DefaultIcon gets an empty icon column, so the command stays
@@ -67,10 +67,10 @@ Public Class FileType
                 Try
                     'on recupere le programme
                     Dim looksubkey2 As RegistryKey
-                    looksubkey2 = Registry.ClassesRoot.OpenSubKey(sb + "\Shell\Open\Command\")
+                    looksubkey2 = Registry.ClassesRoot.OpenSubKey(typeName + "\Shell\Open\Command\")
 
-                    sbb = looksubkey2.GetValue("")
-                    xlistitem.SubItems.Add(sbb)
+                    openCommand = looksubkey2.GetValue("")
+                    xlistitem.SubItems.Add(openCommand)
                     looksubkey2.Close()
                 Catch ex As exception
 

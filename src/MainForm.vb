@@ -38,14 +38,14 @@ Public Class MainForm
     Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Créer un TransparentLabel
-        Dim temp As New TransparentLabel
-        temp.Font = New Font("Tahoma", 8, FontStyle.Bold)
+        Dim MainGrd As New TransparentLabel
+        MainGrd.Font = New Font("Tahoma", 8, FontStyle.Bold)
         ' XScaleFac and YScaleFac are only set in MainForm_Resize. If that has not run before
         ' Load, both are 0 and this label gets zero size.
-        temp.Bounds = New Rectangle(3 * XScaleFac, 2 * YScaleFac, 100 * XScaleFac, 16 * YScaleFac)
-        temp.Text = rm.GetString("MainGrd", ci)
-        PictureBox1.Controls.Add(temp)
-        temp.BringToFront()
+        MainGrd.Bounds = New Rectangle(3 * XScaleFac, 2 * YScaleFac, 100 * XScaleFac, 16 * YScaleFac)
+        MainGrd.Text = rm.GetString("MainGrd", ci)
+        PictureBox1.Controls.Add(MainGrd)
+        MainGrd.BringToFront()
 
         '-- set default registry values
         Try
@@ -86,12 +86,12 @@ Public Class MainForm
             ListViewMain.Items(1).ImageIndex = 1
             ListViewMain.Items(2).ImageIndex = 2
         Else
-            Dim ImagelistSq48 As New ImageList
-            ImagelistSq48.ImageSize = New Size(32, 32)
-            ImagelistSq48.Images.Add(My.Resources.Folder32)
-            ImagelistSq48.Images.Add(My.Resources.PIE32)
-            ImagelistSq48.Images.Add(My.Resources.Filetype32)
-            ListViewMain.LargeImageList = ImagelistSq48
+            Dim ImagelistSq32 As New ImageList
+            ImagelistSq32.ImageSize = New Size(32, 32)
+            ImagelistSq32.Images.Add(My.Resources.Folder32)
+            ImagelistSq32.Images.Add(My.Resources.PIE32)
+            ImagelistSq32.Images.Add(My.Resources.Filetype32)
+            ListViewMain.LargeImageList = ImagelistSq32
             ListViewMain.Items(0).ImageIndex = 0
             ListViewMain.Items(1).ImageIndex = 1
             ListViewMain.Items(2).ImageIndex = 2

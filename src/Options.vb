@@ -12,51 +12,51 @@ Public Class Options
 
     Private Sub BtnTopGrad1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTopGrad1.Click
 
-        Dim fo As New ColorPicker
-        fo.ShowDialog()
-        fo.Dispose()
+        Dim picker As New ColorPicker
+        picker.ShowDialog()
+        picker.Dispose()
         ' The chosen colour is read from VarGlobales.Couleur and saved unchanged.
-        If fo.DialogResult = Windows.Forms.DialogResult.OK Then
+        If picker.DialogResult = Windows.Forms.DialogResult.OK Then
             BtnTopGrad1.BackColor = Color.FromArgb(VarGlobales.Couleur)
-            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
-            reg3.SetValue("TopBarGrad1", VarGlobales.Couleur)
-            reg3.Close()
+            Dim reg As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
+            reg.SetValue("TopBarGrad1", VarGlobales.Couleur)
+            reg.Close()
         End If
 
     End Sub
 
     Private Sub BtnTopGrad2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTopGrad2.Click
 
-        Dim fo As New ColorPicker
-        fo.ShowDialog()
-        fo.Dispose()
-        If fo.DialogResult = Windows.Forms.DialogResult.OK Then
+        Dim picker As New ColorPicker
+        picker.ShowDialog()
+        picker.Dispose()
+        If picker.DialogResult = Windows.Forms.DialogResult.OK Then
             BtnTopGrad2.BackColor = Color.FromArgb(VarGlobales.Couleur)
-            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
-            reg3.SetValue("TopBarGrad2", VarGlobales.Couleur)
-            reg3.Close()
+            Dim reg As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
+            reg.SetValue("TopBarGrad2", VarGlobales.Couleur)
+            reg.Close()
         End If
 
     End Sub
 
     Private Sub BtnTopGrad1Def_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTopGrad1Def.Click
 
-        Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
+        Dim reg As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
         ' The default is stored as the string form of a signed ARGB integer. Opaque (196, 196,
         ' 255) is 0xFFC4C4FF, saved as "-3881729".
-        reg3.SetValue("TopBarGrad1", Color.FromArgb(196, 196, 255).ToArgb.ToString)
-        BtnTopGrad1.BackColor = Color.FromArgb(reg3.GetValue("TopBarGrad1"))
-        reg3.Close()
+        reg.SetValue("TopBarGrad1", Color.FromArgb(196, 196, 255).ToArgb.ToString)
+        BtnTopGrad1.BackColor = Color.FromArgb(reg.GetValue("TopBarGrad1"))
+        reg.Close()
 
     End Sub
 
     Private Sub BtnTopGrad2Def_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTopGrad2Def.Click
 
-        Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
+        Dim reg As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
         ' Opaque (118, 132, 255) is 0xFF7684FF, saved as "-9009921".
-        reg3.SetValue("TopBarGrad2", Color.FromArgb(118, 132, 255).ToArgb.ToString)
-        BtnTopGrad2.BackColor = Color.FromArgb(reg3.GetValue("TopBarGrad2"))
-        reg3.Close()
+        reg.SetValue("TopBarGrad2", Color.FromArgb(118, 132, 255).ToArgb.ToString)
+        BtnTopGrad2.BackColor = Color.FromArgb(reg.GetValue("TopBarGrad2"))
+        reg.Close()
 
     End Sub
 
@@ -67,15 +67,15 @@ Public Class Options
         yScaleFac = Me.AutoScaleDimensions.Height / 96
         xScaleFac = Me.AutoScaleDimensions.Width / 96
 
-        Dim TransparentLabelTest As New TransparentLabel
-        TransparentLabelTest.Font = New Font("Tahoma", 8, FontStyle.Bold)
+        Dim OptionsGrd As New TransparentLabel
+        OptionsGrd.Font = New Font("Tahoma", 8, FontStyle.Bold)
 
-        With TransparentLabelTest
+        With OptionsGrd
             .Bounds = New Rectangle(3 * xScaleFac, 2 * yScaleFac, 100 * xScaleFac, 16 * yScaleFac)
             .Text = rm.GetString("OptionsGrd", ci)
-            Me.Controls.Add(TransparentLabelTest)
+            Me.Controls.Add(OptionsGrd)
             ' Brought to front so no other control covers the title label.
-            TransparentLabelTest.BringToFront()
+            OptionsGrd.BringToFront()
         End With
 
         Try
@@ -91,44 +91,44 @@ Public Class Options
         Try
             ' CreateSubKey makes the key if it is missing, so the first load seeds the same
             ' defaults the reset buttons use.
-            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
-            Dim valeurgrad1 As Object = reg3.GetValue("TopBarGrad1")
+            Dim reg As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
+            Dim valeurgrad1 As Object = reg.GetValue("TopBarGrad1")
             If valeurgrad1 Is Nothing Then
-                reg3.SetValue("TopBarGrad1", Color.FromArgb(196, 196, 255).ToArgb.ToString)
+                reg.SetValue("TopBarGrad1", Color.FromArgb(196, 196, 255).ToArgb.ToString)
                 BtnTopGrad1.BackColor = Color.FromArgb(196, 196, 255)
             Else
                 ' The stored value is a string, and Visual Basic converts it to Integer for
                 ' FromArgb. A non-numeric value throws, and the button keeps its designer white.
                 BtnTopGrad1.BackColor = Color.FromArgb(valeurgrad1.ToString)
             End If
-            reg3.Close()
+            reg.Close()
         Catch ex As Exception
             'Error
         End Try
 
         Try
-            Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
-            Dim valeurgrad2 As Object = reg3.GetValue("TopBarGrad2")
+            Dim reg As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT")
+            Dim valeurgrad2 As Object = reg.GetValue("TopBarGrad2")
             If valeurgrad2 Is Nothing Then
-                reg3.SetValue("TopBarGrad2", Color.FromArgb(118, 132, 255).ToArgb.ToString)
+                reg.SetValue("TopBarGrad2", Color.FromArgb(118, 132, 255).ToArgb.ToString)
                 BtnTopGrad2.BackColor = Color.FromArgb(118, 132, 255)
             Else
                 BtnTopGrad2.BackColor = Color.FromArgb(valeurgrad2.ToString)
             End If
-            reg3.Close()
+            reg.Close()
         Catch ex As Exception
             'Error
         End Try
 
         Try
             ' The checkbox only reflects whether the .ixt key exists under ClassesRoot.
-            Dim reg3 As RegistryKey = Registry.ClassesRoot.OpenSubKey(".ixt")
-            If reg3 Is Nothing Then
+            Dim reg As RegistryKey = Registry.ClassesRoot.OpenSubKey(".ixt")
+            If reg Is Nothing Then
                 CheckBoxixtfile.Checked = False
             Else
                 CheckBoxixtfile.Checked = True
             End If
-            reg3.Close()
+            reg.Close()
         Catch ex As Exception
             'La clé n'existe pas donc on ne met rien dans la CheckBox
         End Try
@@ -152,31 +152,31 @@ Public Class Options
 
     Private Sub TextBoxFaviconXT_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxFaviconXT.TextChanged
 
-        Dim reg3 As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
+        Dim reg As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DALNOLIX Software\IconXT\")
         ' Every keystroke is saved, with no check that the path exists.
-        reg3.SetValue("PathFaviconXT", TextBoxFaviconXT.Text)
-        reg3.Close()
+        reg.SetValue("PathFaviconXT", TextBoxFaviconXT.Text)
+        reg.Close()
 
     End Sub
 
     Private Sub CheckBoxixtfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxixtfile.Click
         ' Checked already holds the state the user just clicked to.
         If CheckBoxixtfile.Checked = True Then
-            Dim reg3 As RegistryKey = Registry.ClassesRoot.CreateSubKey(".ixt")
+            Dim reg As RegistryKey = Registry.ClassesRoot.CreateSubKey(".ixt")
             ' An empty name sets the key's default value, here the class name the extension points
             ' to.
-            reg3.SetValue("", "ixtfile")
-            reg3.Close()
-            reg3 = Registry.ClassesRoot.CreateSubKey("ixtfile")
-            reg3.SetValue("", "IconXT Skin File")
-            reg3.Close()
-            reg3 = Registry.ClassesRoot.CreateSubKey("ixtfile\DefaultIcon")
-            reg3.SetValue("", (VarGlobales.appath + "\IconXT2Type.dll,-101"))
-            reg3.Close()
-            reg3 = Registry.ClassesRoot.CreateSubKey("ixtfile\Shell\Open\Command")
+            reg.SetValue("", "ixtfile")
+            reg.Close()
+            reg = Registry.ClassesRoot.CreateSubKey("ixtfile")
+            reg.SetValue("", "IconXT Skin File")
+            reg.Close()
+            reg = Registry.ClassesRoot.CreateSubKey("ixtfile\DefaultIcon")
+            reg.SetValue("", (VarGlobales.appath + "\IconXT2Type.dll,-101"))
+            reg.Close()
+            reg = Registry.ClassesRoot.CreateSubKey("ixtfile\Shell\Open\Command")
             ' %1 is replaced with the path of the file being opened.
-            reg3.SetValue("", Chr(34) & Assembly.GetExecutingAssembly.Location & Chr(34) & Chr(34) & "%1" & Chr(34))
-            reg3.Close()
+            reg.SetValue("", Chr(34) & Assembly.GetExecutingAssembly.Location & Chr(34) & Chr(34) & "%1" & Chr(34))
+            reg.Close()
         Else
             Dim keyClassesRoot As RegistryKey = Registry.ClassesRoot
             ' DeleteSubKeyTree also removes the DefaultIcon and Shell subkeys created above.

@@ -50,12 +50,12 @@ Public Class Skin
         Else
             ' Passed to Dossier through the shared module, as a bare file name.
             Main_Pathdll = ComboBoxIconsSet.SelectedItem.ToString
-            Dim f2 As New Dossier
+            Dim FormDossier As New Dossier
             ' The title is blank while Dossier is shown modally and set back to IconXT once it
             ' closes.
             Me.Text = ""
-            f2.ShowDialog()
-            f2.Dispose()
+            FormDossier.ShowDialog()
+            FormDossier.Dispose()
             Me.Text = "IconXT"
         End If
     End Sub
