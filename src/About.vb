@@ -53,7 +53,7 @@ Public Class About
     End Sub
 
     Private Sub LinkLabelSELRILIA_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabelSELRILIA.Click
-        Dim p As Process = Process.Start("iexplore.exe", "www.minolix.example")
+        Process.Start("iexplore.exe", "www.minolix.example")
     End Sub
 
 End Class

@@ -35,7 +35,7 @@ Public Class BuildIcon
                 ' Folders are read from the element named after the two-letter UI language, e.g.
                 ' "/foldersinfo/fr/folder"; if it is absent the list is empty and the current
                 ' folder values stay as they were.
-                nodelist = docu.SelectNodes("/foldersinfo/" & ci.TwoLetterISOLanguageName.ToString & "/folder")
+                nodelist = docu.SelectNodes("/foldersinfo/" & ci.TwoLetterISOLanguageName & "/folder")
                 For Each folderinfo In nodelist
                     ' Each folder node is expected to hold name, path and icon as its first three
                     ' children; a later matching name overwrites an earlier one.

@@ -124,14 +124,14 @@ Public Class Dossier
 
         ' The predefined list is only offered for en, fr, no and de; any other language forces the
         ' custom tree.
-        If ci.TwoLetterISOLanguageName.ToString = "en" Or ci.TwoLetterISOLanguageName.ToString = "fr" Or ci.TwoLetterISOLanguageName.ToString = "no" Or ci.TwoLetterISOLanguageName.ToString = "de" Then
+        If ci.TwoLetterISOLanguageName = "en" Or ci.TwoLetterISOLanguageName = "fr" Or ci.TwoLetterISOLanguageName = "no" Or ci.TwoLetterISOLanguageName = "de" Then
             Try
                 Dim xmlDoc As New XmlDocument()
                 ' With no resolver, external DTDs or entities named in the file are not fetched.
                 xmlDoc.XmlResolver = Nothing
                 xmlDoc.Load(IO.Path.Combine(appath, "FolderInfo.xml"))
                 ' The language code is the element name, e.g. "/foldersinfo/fr/folder".
-                Dim foldersNode = xmlDoc.SelectNodes("/foldersinfo/" + ci.TwoLetterISOLanguageName.ToString + "/folder")
+                Dim foldersNode = xmlDoc.SelectNodes("/foldersinfo/" + ci.TwoLetterISOLanguageName + "/folder")
                 Dim foldernode As Xml.XmlNode
                 For Each foldernode In foldersNode
                     ' Only the text of each folder's first child is listed.

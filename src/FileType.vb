@@ -85,9 +85,6 @@ Public Class FileType
 
         Next
 
-        Dim itm As Listviewitem
-        itm = Listview1.FocusedItem
-
     End Sub
 
    

@@ -67,7 +67,7 @@ Module LogFile
         Dim dwStorePages As UInt32
         Dim dwRamPages As UInt32
         Dim dwPageSize As UInt32
-        Dim RetCodeDWord As Integer = GetSystemMemoryDivision(dwStorePages, dwRamPages, dwPageSize)
+        GetSystemMemoryDivision(dwStorePages, dwRamPages, dwPageSize)
         Dim mem As New MEMORYSTATUS
 
         GlobalMemoryStatus(mem)

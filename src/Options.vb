@@ -175,7 +175,7 @@ Public Class Options
             reg.Close()
             reg = Registry.ClassesRoot.CreateSubKey("ixtfile\Shell\Open\Command")
             ' %1 is replaced with the path of the file being opened.
-            reg.SetValue("", Chr(34) & Assembly.GetExecutingAssembly.Location & Chr(34) & Chr(34) & "%1" & Chr(34))
+            reg.SetValue("", ControlChars.Quote & Assembly.GetExecutingAssembly.Location & ControlChars.Quote & ControlChars.Quote & "%1" & ControlChars.Quote)
             reg.Close()
         Else
             Dim keyClassesRoot As RegistryKey = Registry.ClassesRoot

@@ -112,7 +112,7 @@ Public Class TransparentLabel : Inherits Control
             bPaintOnce = False
             With e.Graphics
                 Dim brush As New SolidBrush(Me.ForeColor)
-                .DrawString(Text, Font, brush, CSng(1), CSng(1))
+                .DrawString(Text, Font, brush, 1, 1)
                 brush.Dispose()
             End With
         End If
